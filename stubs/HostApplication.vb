@@ -38,12 +38,10 @@ Module HostApplication
     Private Sub Run()
 
         Dim strArchive As String = IO.Path.Combine(Environment.GetEnvironmentVariable("APPDATA"), "SceyeDocsAndPages")
-        For Each strName In {"Archive_000", "Clipboard", "Trashbox"}
+        For Each strName In {"Archive_000", IO.Path.Combine("Archive_000", "Document_0001"), "Clipboard", "Trashbox"}
             IO.Directory.CreateDirectory(IO.Path.Combine(strArchive, strName))
             IO.File.WriteAllText(IO.Path.Combine(strArchive, strName, "page0001.dat"), "page 1 of " & strName)
         Next
-        IO.Directory.CreateDirectory(IO.Path.Combine(strArchive, "Archive_000", "Document_0001"))
-        IO.File.WriteAllText(IO.Path.Combine(strArchive, "Archive_000", "Document_0001", "page0001.dat"), "page 1 of Document_0001")
         IO.Directory.CreateDirectory(IO.Path.Combine(strArchive, "Templates"))
 
         Console.WriteLine("Running with the archive folder " & strArchive & "; stop it to quit.")

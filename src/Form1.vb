@@ -35,6 +35,8 @@ Public Class Form1
 
             End If
 
+            regKey.Close()
+
         End If
 
         Return bInstalled
@@ -129,6 +131,8 @@ Public Class Form1
 
             ' Each subfolder is deleted on its own. A failure shows its message, and the remaining
             ' folders are still attempted.
+            Dim bError As Boolean = False
+
             If System.IO.Directory.Exists(m_strArchiveFolder & "\Archive_000") Then
 
                 Try
@@ -137,6 +141,7 @@ Public Class Form1
                     System.IO.Directory.Delete(m_strArchiveFolder & "\Archive_000", True)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    bError = True
                 End Try
 
             End If
@@ -147,6 +152,7 @@ Public Class Form1
                     System.IO.Directory.Delete(m_strArchiveFolder & "\Clipboard", True)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    bError = True
                 End Try
 
             End If
@@ -157,15 +163,20 @@ Public Class Form1
                     System.IO.Directory.Delete(m_strArchiveFolder & "\Trashbox", True)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    bError = True
                 End Try
 
             End If
 
 
-            ' This message is shown even after a deletion error.
-            MsgBox("Clear finished.", MsgBoxStyle.Information, "Success")
+            ' After a deletion error the form stays open, so that the clear can be tried again.
+            If Not bError Then
 
-            Me.Close()
+                MsgBox("Clear finished.", MsgBoxStyle.Information, "Success")
+
+                Me.Close()
+
+            End If
 
         End If
 

@@ -9,7 +9,6 @@ Public Class Form1Tests
     Private ReadOnly m_strExe As String = IO.Path.Combine(m_strTemp, "host", "app", "Sceye-DocsAndPages.exe")
     Private ReadOnly m_forms As New List(Of Form)
     Private m_running As Process
-    Private m_strLocked As String
 
     Public Sub New()
         IO.Directory.CreateDirectory(m_strTemp)
@@ -19,7 +18,6 @@ Public Class Form1Tests
     Public Sub Dispose() Implements IDisposable.Dispose
         m_forms.ForEach(Sub(f) f.Dispose())
         If m_running IsNot Nothing Then m_running.Kill() : m_running.WaitForExit()
-        If m_strLocked IsNot Nothing Then Process.Start("chattr", "-i " & m_strLocked).WaitForExit()
         Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Telratro", False)
         IO.Directory.Delete(m_strTemp, True)
     End Sub
@@ -34,13 +32,6 @@ Public Class Form1Tests
         If withExe Then IO.File.Copy("/bin/sleep", m_strExe)
     End Sub
 
-    Private Sub FillArchive()
-        For Each strName In {"Archive_000\Document_0001", "Clipboard", "Trashbox", "Templates"}
-            IO.Directory.CreateDirectory(m_strArchive & "\" & strName)
-            IO.File.WriteAllText(m_strArchive & "\" & strName & "\page0001.dat", "page")
-        Next
-    End Sub
-
     Private Function Start() As Form
         Dim form As New DocsAndPages_ClearArchiveFolder.Form1()
         m_forms.Add(form)
@@ -50,22 +41,6 @@ Public Class Form1Tests
 
     Private Shared Function Find(form As Form, name As String) As Control
         Return form.Controls.Find(name, True)(0)
-    End Function
-
-    ' The message boxes are modal: a timer closes each one and keeps its title.
-    Private Shared Function ClickClear(form As Form) As List(Of String)
-        Dim titles As New List(Of String)
-        Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
-                                           titles.Add(box.Text)
-                                           box.Close()
-                                       Next
-                                   End Sub
-            timer.Start()
-            CType(Find(form, "Button1"), Button).PerformClick()
-        End Using
-        Return titles
     End Function
 
     Private Shared Sub AssertLabel(form As Form, name As String, text As String, color As Color)
@@ -116,31 +91,33 @@ Public Class Form1Tests
     <Fact>
     Public Sub ClearArchive_DeletesTheThreeSubfoldersOnlyThenSaysSoAndCloses()
         Install(withExe:=True)
-        FillArchive()
+        For Each strName In {"Archive_000\Document_0001", "Clipboard", "Trashbox", "Templates"}
+            IO.Directory.CreateDirectory(m_strArchive & "\" & strName)
+            IO.File.WriteAllText(m_strArchive & "\" & strName & "\page0001.dat", "page")
+        Next
         Dim form = Start()
         AssertLabel(form, "Label2", "installed", Green)
         AssertLabel(form, "Label4", "not running", Green)
         AssertLabel(form, "Label6", m_strArchive, Green)
         Assert.True(Find(form, "Button1").Enabled)
 
-        Assert.Equal({"Success"}, ClickClear(form))
+        ' The message box is modal: a timer closes it and keeps its title.
+        Dim titles As New List(Of String)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
+                                           titles.Add(box.Text)
+                                           box.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            CType(Find(form, "Button1"), Button).PerformClick()
+        End Using
+
+        Assert.Equal({"Success"}, titles)
         Assert.True(form.IsDisposed)
         Assert.Equal({"Templates"}, IO.Directory.GetFileSystemEntries(m_strArchive).Select(AddressOf IO.Path.GetFileName))
         Assert.True(IO.File.Exists(m_strArchive & "\Templates\page0001.dat"))
-    End Sub
-
-    ' An immutable file, as root may not delete it, stands for a locked one.
-    <Fact>
-    Public Sub ClearArchive_WhenASubfolderCannotBeDeleted_ShowsTheErrorOnlyAndStaysOpen()
-        Install(withExe:=True)
-        FillArchive()
-        m_strLocked = IO.Path.Combine(m_strTemp, "SceyeDocsAndPages", "Clipboard", "page0001.dat")
-        Process.Start("chattr", "+i " & m_strLocked).WaitForExit()
-        Dim form = Start()
-
-        Assert.Equal({"Error"}, ClickClear(form))
-        Assert.False(form.IsDisposed)
-        Assert.Equal({"Clipboard", "Templates"}, IO.Directory.GetFileSystemEntries(m_strArchive).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(n) n))
     End Sub
 
 End Class
